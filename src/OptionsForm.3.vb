@@ -271,6 +271,50 @@ Public Class TextBoxStyle
     Public Property TextColor As String
     Public Property Size As Size
     Public Property Location As Point
+
+    Public Sub New()
+    End Sub
+
+    Public Sub New(visible As Boolean, fontSize As Single, backColor As String, textColor As String, size As Size, location As Point)
+        Me.Visible = visible
+        Me.FontSize = fontSize
+        Me.BackColor = backColor
+        Me.TextColor = textColor
+        Me.Size = size
+        Me.Location = location
+    End Sub
+End Class
+
+''' <summary>
+''' Colors are stored as strings like TextBoxStyle's. A -1 in Size or Location means "not set", and
+''' the button keeps its designer value.
+''' </summary>
+Public Class ButtonStyle
+    Public Property BackColor As String
+    Public Property MouseOverBGColor As String
+    Public Property TextColor As String
+    Public Property BorderColor As String
+    Public Property BorderSize As Integer
+    Public Property DefaultText As String
+    Public Property FontSize As Single
+    Public Property Size As Size
+    Public Property Location As Point
+
+    Public Sub New()
+    End Sub
+
+    Public Sub New(backColor As String, mouseOverBGColor As String, textColor As String, borderColor As String, borderSize As Integer,
+                   defaultText As String, fontSize As Single, size As Size, location As Point)
+        Me.BackColor = backColor
+        Me.MouseOverBGColor = mouseOverBGColor
+        Me.TextColor = textColor
+        Me.BorderColor = borderColor
+        Me.BorderSize = borderSize
+        Me.DefaultText = defaultText
+        Me.FontSize = fontSize
+        Me.Size = size
+        Me.Location = location
+    End Sub
 End Class
 
 ''' <summary>
