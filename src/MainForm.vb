@@ -28,6 +28,25 @@ Public Class MainForm
     ''' </summary>
     Private FadeCurrentVolume As Decimal, FadeIntervals As Integer, FadeVolumeStep As Decimal
 
+    ''' <summary>
+    ''' Sets the program's folders after the controls are built. Every folder ends with a
+    ''' separator, because file names are joined straight on.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        Dim separator As Char = Path.DirectorySeparatorChar
+        sPath = Application.StartupPath & separator
+        MusicPath = sPath & "music" & separator
+        IconsPath = sPath & "icons" & separator
+        ThemesPath = sPath & "themes" & separator
+        LanguagesPath = sPath & "languages" & separator
+        AlarmsPath = sPath & "alarms" & separator
+        DefaultAlarmsFile = AlarmsPath & "LastKnownAlarms.xml"
+        AcceptableIdleIcons = New String() {"idle.png", "idle.jpg", "idle.gif"}
+        Default_Form_Size = Me.Size
+        Alarms = New ArrayList
+    End Sub
+
     Public ReadOnly Property IconsDirectory() As String
         Get
             Return IconsPath
@@ -92,7 +111,7 @@ Public Class MainForm
             ' used.
             Boolean.TryParse(myTheme.UseBackgroundImage, ApplyBackgroundImage)
             If ApplyBackgroundImage = True Then
-                BackgroundImagePath = Me.ThemesPath & myTheme.ThemeName & "\"
+                BackgroundImagePath = Me.ThemesPath & myTheme.ThemeName & Path.DirectorySeparatorChar
 
                 BackgroundImageNames = New String() {"bg.png", "bg.jpg", "bg.gif", _
                                                      "background.png", "background.jpg", "background.gif"}
@@ -305,7 +324,7 @@ Public Class MainForm
     Private Sub LoadDefaultTheme()
         Dim ThemePath As String
 
-        ThemePath = ThemesPath & DEFAULT_THEME_NAME & "\" & DEFAULT_THEME_NAME & ".xml"
+        ThemePath = ThemesPath & DEFAULT_THEME_NAME & Path.DirectorySeparatorChar & DEFAULT_THEME_NAME & ".xml"
         If File.Exists(ThemePath) Then
             Dim ThemeDataManager As New ThemeDataManager
             Dim Theme As New Theme
