@@ -221,6 +221,9 @@ Public Class MainForm
             Dim AlarmDataManager As New AlarmDataManager
             AlarmDataManager.SaveAlarmList(Alarms, DefaultAlarmsFile)
         End If
+        ' Under Mono a tray icon still shown when DarkOwl ends is taken down by its finalizer after
+        ' the display connection is gone, which crashes the exit; it is hidden here instead.
+        NotifyIcon1.Visible = False
     End Sub
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sLastKnownTheme As String
