@@ -279,6 +279,8 @@ Public Class MainForm
 
             Trace.WriteLine("[Language=<default>]")
             Trace.Flush()
+            ' The built-in texts go to a template of every text a language file can change.
+            LanguageDataManager.SaveDefaultLanguageXML(LanguageDataManager.LanguagePath & "default.xml")
         Else
             LastKnownLanguagePath = LanguagesPath & LastKnownLanguage
             If File.Exists(LastKnownLanguagePath) Then

@@ -12,7 +12,7 @@ Partial Public Class OptionsForm
         RefreshLanguageList()
         ToggleNotifyIconChecks()
         'Find and load DarkOwl logo
-        Dim imgPath As String = Application.StartupPath & "\DarkOwl.png"
+        Dim imgPath As String = Application.StartupPath & Path.DirectorySeparatorChar & "DarkOwl.png"
         ' A missing logo is only traced, and the About picture stays empty.
         If File.Exists(imgPath) Then
             uipicAboutDarkOwl.Image = Image.FromFile(imgPath)
@@ -22,7 +22,7 @@ Partial Public Class OptionsForm
             Trace.Flush()
         End If
         uilblAboutVersion.Text = Me.ProductName & " " & Me.ProductVersion
-        uilblAboutCopyright.Text = My.Application.Info.Copyright & " " & Me.CompanyName
+        uilblAboutCopyright.Text = My.Application.Info.Copyright & " " & My.Application.Info.CompanyName
         'Site link
         _siteLink = DataManager.GetLinkPatch()(0)
         uilblAboutPelrelixLink.Text = DataManager.GetLinkPatch()(1)
@@ -415,10 +415,10 @@ Partial Public Class OptionsForm
                     ' The loop does not stop at a match, so a later file in the list replaces an
                     ' earlier one. For example, a folder with both bg.gif and bg.png shows bg.png.
                     For i = 0 To imgFiles.Count - 1
-                        ' This path adds "\" itself between the theme name and the file name.
+                        ' This path adds the separator itself between the theme name and the file name.
                         Dim bgPath As String = ThemesPath & _
                                                WorkingTheme.ThemeName & _
-                                               "\" & _
+                                               Path.DirectorySeparatorChar & _
                                                imgFiles(i)
                         If File.Exists(bgPath) Then
                             uipnlFormPreview.BackgroundImage = Image.FromFile(bgPath)

@@ -184,7 +184,7 @@ Partial Class OptionsForm
         Me.uilblGeneralOptionsHelp.Name = "uilblGeneralOptionsHelp"
         Me.uilblGeneralOptionsHelp.Size = New System.Drawing.Size(252, 26)
         Me.uilblGeneralOptionsHelp.TabIndex = 7
-        Me.uilblGeneralOptionsHelp.Tag = "To see the effects of your changes immediately, you`"
+        Me.uilblGeneralOptionsHelp.Tag = "To see the effects of your changes immediately, you\nwill  need to click apply. `"
         Me.uilblGeneralOptionsHelp.Text = "To see the effects of your changes immediately, you" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "will  need to click apply. "
         '
         'uibtnApplyGeneralOptions

@@ -8,7 +8,7 @@ Partial Public Class OptionsForm
     ''' <summary>
     ''' Declares a var for the themes folder
     ''' </summary>
-    Private ThemesPath As String = Application.StartupPath & "\themes\"
+    Private ThemesPath As String = Application.StartupPath & IO.Path.DirectorySeparatorChar & "themes" & IO.Path.DirectorySeparatorChar
 
     ''' <summary>
     ''' Declares a var for the languages folder

@@ -121,23 +121,26 @@ Friend Module ProgramHelper
     End Function
 
     ''' <summary>
-    ''' Calls open, which shows a modal dialog, and runs body on that dialog once it shows, as a user
-    ''' at the dialog would. The dialog is closed if body leaves it open, and what body throws is
-    ''' rethrown once open returns.
+    ''' Calls open, which shows modal dialogs, and runs each body in turn on the next dialog that
+    ''' shows, as a user at the dialog would. A dialog that its body leaves open is closed, and what a
+    ''' body throws is rethrown once open returns.
     ''' </summary>
-    Friend Sub InDialog(ByVal open As Action, ByVal body As Action(Of Form))
-        Dim before As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
+    Friend Sub InDialog(ByVal open As Action, ByVal ParamArray bodies() As Action(Of Form))
+        Dim seen As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
         Dim failure As Exception = Nothing
+        Dim answered As Integer = 0
         Dim watch As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler watch.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso Not before.Contains(f))
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso Not seen.Contains(f))
                                    If dialog Is Nothing Then Return
-                                   watch.Stop()
+                                   seen.Add(dialog)
+                                   answered += 1
+                                   If answered = bodies.Length Then watch.Stop()
                                    Try
                                        Pump(50)
-                                       body(dialog)
+                                       bodies(answered - 1)(dialog)
                                    Catch ex As Exception
-                                       failure = ex
+                                       If failure Is Nothing Then failure = ex
                                    Finally
                                        If Not dialog.IsDisposed AndAlso dialog.Visible Then dialog.Close()
                                    End Try
@@ -149,6 +152,7 @@ Friend Module ProgramHelper
             watch.Dispose()
         End Try
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+        Assert.Equal(bodies.Length, answered)
     End Sub
 
     ''' <summary>
