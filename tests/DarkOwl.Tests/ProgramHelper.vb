@@ -37,6 +37,11 @@ Friend Module ProgramHelper
         Return worker
     End Function
 
+    Friend Sub EndFormsThread()
+        Work.CompleteAdding()
+        FormsThread.Join()
+    End Sub
+
     ''' <summary>
     ''' Runs body on the forms' thread and rethrows what it throws.
     ''' </summary>
@@ -200,3 +205,25 @@ Friend Module ProgramHelper
     End Function
 
 End Module
+
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramEnd)
+End Class
+
+''' <summary>
+''' Closes DarkOwl's forms and ends their thread once the tests are done, so the test domain unloads.
+''' </summary>
+Public Class ProgramEnd
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OnFormsThread(Sub()
+                          Forms.MainForm = Nothing
+                          For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                              open.Dispose()
+                          Next
+                      End Sub)
+        EndFormsThread()
+    End Sub
+End Class
