@@ -104,11 +104,15 @@ Friend Module ProgramHelper
         Return main
     End Function
 
+    ''' <summary>
+    ''' Handles events for a while. The short sleep keeps the clock's timer on time: each tick is due
+    ''' a full interval after the last one ran, and a late tick can pass over an alarm's second.
+    ''' </summary>
     Friend Sub Pump(ByVal milliseconds As Integer)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
         Do
             Application.DoEvents()
-            Thread.Sleep(10)
+            Thread.Sleep(1)
         Loop While Now < until
     End Sub
 
@@ -120,7 +124,7 @@ Friend Module ProgramHelper
         Do Until done()
             If Now > until Then Return False
             Application.DoEvents()
-            Thread.Sleep(10)
+            Thread.Sleep(1)
         Loop
         Return True
     End Function
@@ -132,6 +136,7 @@ Friend Module ProgramHelper
     ''' </summary>
     Friend Sub InDialog(ByVal open As Action, ByVal ParamArray bodies() As Action(Of Form))
         Dim seen As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
+        Dim shown As New List(Of Form)
         Dim failure As Exception = Nothing
         Dim answered As Integer = 0
         Dim watch As New Windows.Forms.Timer With {.Interval = 50}
@@ -139,6 +144,7 @@ Friend Module ProgramHelper
                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso Not seen.Contains(f))
                                    If dialog Is Nothing Then Return
                                    seen.Add(dialog)
+                                   shown.Add(dialog)
                                    answered += 1
                                    If answered = bodies.Length Then watch.Stop()
                                    Try
@@ -155,6 +161,12 @@ Friend Module ProgramHelper
             open()
         Finally
             watch.Dispose()
+            ' The program leaves its closed dialogs to the finalizer, which under Mono fails once
+            ' their owner is gone; they are disposed here while it still stands. A file or folder
+            ' dialog's form stays: its dialog shows it again.
+            For Each dialog As Form In shown
+                If dialog.GetType().DeclaringType IsNot GetType(CommonDialog) Then dialog.Dispose()
+            Next
         End Try
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Assert.Equal(bodies.Length, answered)
@@ -218,12 +230,7 @@ Public Class ProgramEnd
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        OnFormsThread(Sub()
-                          Forms.MainForm = Nothing
-                          For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                              open.Dispose()
-                          Next
-                      End Sub)
+        OnFormsThread(Sub() Forms.MainForm = Nothing)
         EndFormsThread()
     End Sub
 End Class
