@@ -104,20 +104,14 @@ Friend Module ProgramHelper
         Return main
     End Function
 
-    ''' <summary>
-    ''' Handles events for a while. The short sleep keeps the clock's timer on time: each tick is due
-    ''' a full interval after the last one ran, and a late tick can pass over an alarm's second.
-    ''' </summary>
     Friend Sub Pump(ByVal milliseconds As Integer)
-        Dim until As Date = Now.AddMilliseconds(milliseconds)
-        Do
-            Application.DoEvents()
-            Thread.Sleep(1)
-        Loop While Now < until
+        WaitFor(Function() False, milliseconds / 1000)
     End Sub
 
     ''' <summary>
-    ''' Handles events until done says so; False when it has not after timeout seconds.
+    ''' Handles events until done says so; False when it has not after timeout seconds. The short
+    ''' sleep keeps the clock's timer on time: each tick is due a full interval after the last one
+    ''' ran, and a late tick can pass over an alarm's second.
     ''' </summary>
     Friend Function WaitFor(ByVal done As Func(Of Boolean), Optional ByVal timeout As Double = 5) As Boolean
         Dim until As Date = Now.AddSeconds(timeout)
