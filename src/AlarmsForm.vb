@@ -427,8 +427,8 @@ Public Class AlarmsForm
 
     Private Sub OpenDarkOwlDirectoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenDarkOwlDirectoryToolStripMenuItem.Click
         If IO.Directory.Exists(sPath) Then
-            ' Starting a folder path opens it in the Windows shell.
-            Process.Start(sPath)
+            ' Starting a folder path opens it in the shell.
+            DataManager.OpenInShell(sPath)
         Else
             MessageBox.Show("The directory, " & vbCrLf & sPath & vbCrLf & "does not exist.")
             Trace.WriteLine("(OpenDarkOwlDirectoryToolStripMenuItem_Click; The directory, " & vbCrLf & sPath & vbCrLf & "does not exist.)")

@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Shared helpers for the data managers and forms: names in XML files, escaped text, file lookups
-''' in folders, and the About link.
+''' in folders, the About link, and opening a folder or address in the shell.
 ''' </summary>
 Public Class DataManager
 
@@ -76,5 +76,17 @@ Public Class DataManager
     Public Shared Function GetLinkPatch() As String()
         Return New String() {SITE_LINK, SITE_LINK}
     End Function
+
+    ''' <summary>
+    ''' Opens a folder or an address as the shell does. On Unix it starts xdg-open with it, since
+    ''' Mono's Process.Start does not hand such a target on.
+    ''' </summary>
+    Public Shared Sub OpenInShell(ByVal target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & target & """")
+        Else
+            Process.Start(target)
+        End If
+    End Sub
 
 End Class

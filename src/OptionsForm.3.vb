@@ -184,7 +184,7 @@ Partial Public Class OptionsForm
         Try
             ' Errors from starting the link, such as an empty or invalid address, are traced and
             ' shown to the user.
-            Process.Start(_siteLink)
+            DataManager.OpenInShell(_siteLink)
         Catch ex As Exception
             Trace.WriteLine(ex.ToString)
             Trace.Flush()

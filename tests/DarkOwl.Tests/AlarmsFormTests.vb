@@ -109,7 +109,7 @@ Public Class AlarmsFormTests
     End Sub
 
     <Fact>
-    Public Sub FileMenuSavesListAsSavesAgainAndOpensAnotherList()
+    Public Sub FileMenuSavesListAsSavesAgainOpensAnotherListAndOpensProgramFolder()
         OnFormsThread(
             Sub()
                 Dim folder As String = ProgramFolder & "alarms/"
@@ -136,6 +136,10 @@ Public Class AlarmsFormTests
                         Assert.Equal(1, form.uilstAlarms.Items.Count)
                         Assert.Equal({"10:15:00 AM", "Brunch", "song.mp3", "NoRepeat"}, Row(form, 0))
                         Assert.Equal("Brunch", CType(main.Alarms.Item(0), Alarm).Message)
+
+                        Dim opened As String = OpenedInShell(Sub() form.OpenDarkOwlDirectoryToolStripMenuItem.PerformClick())
+                        Assert.Equal(Application.StartupPath, opened)
+                        Assert.True(form.Visible)
                     End Sub)
             End Sub)
     End Sub

@@ -271,7 +271,7 @@ Public Class OptionsFormTests
     End Sub
 
     <Fact>
-    Public Sub AboutShowsVersionCopyrightAndSiteLink()
+    Public Sub AboutShowsVersionCopyrightAndOpensSiteLink()
         OnFormsThread(
             Sub()
                 Dim main As MainForm = StartProgram()
@@ -281,6 +281,11 @@ Public Class OptionsFormTests
                         Assert.Equal("DarkOwl 1.0.0.0", options.uilblAboutVersion.Text)
                         Assert.Equal("Copyright © 2010 Pelrelix", options.uilblAboutCopyright.Text)
                         Assert.Equal("http://www.owl-clock-site.example", options.uilblAboutPelrelixLink.Text)
+
+                        Dim link As LinkLabel = options.uilblAboutPelrelixLink
+                        Dim click As Reflection.MethodInfo = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                        Dim opened As String = OpenedInShell(Sub() InDialog(Sub() click.Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})))
+                        Assert.Equal("http://www.owl-clock-site.example", opened)
                     End Sub)
             End Sub)
     End Sub

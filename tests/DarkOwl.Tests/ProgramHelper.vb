@@ -125,8 +125,8 @@ Friend Module ProgramHelper
 
     ''' <summary>
     ''' Calls open, which shows modal dialogs, and runs each body in turn on the next dialog that
-    ''' shows, as a user at the dialog would. A dialog that its body leaves open is closed, and what a
-    ''' body throws is rethrown once open returns.
+    ''' shows, as a user at the dialog would. A dialog that its body leaves open is closed, as is one
+    ''' beyond the bodies, and what a body throws is rethrown once open returns.
     ''' </summary>
     Friend Sub InDialog(ByVal open As Action, ByVal ParamArray bodies() As Action(Of Form))
         Dim seen As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
@@ -143,6 +143,7 @@ Friend Module ProgramHelper
                                    If answered = bodies.Length Then watch.Stop()
                                    Try
                                        Pump(50)
+                                       If answered > bodies.Length Then Throw New InvalidOperationException("A dialog showed that was not expected: " & dialog.Text)
                                        bodies(answered - 1)(dialog)
                                    Catch ex As Exception
                                        If failure Is Nothing Then failure = ex
@@ -193,6 +194,21 @@ Friend Module ProgramHelper
             found.AddRange(FindControls(Of T)(child))
         Next
         Return found
+    End Function
+
+    ''' <summary>
+    ''' What body hands to the desktop's opener. With no desktop found, xdg-open passes an address or
+    ''' a folder to $BROWSER, here a script that writes it to a file; the opener runs apart, so the
+    ''' file is waited for.
+    ''' </summary>
+    Friend Function OpenedInShell(ByVal body As Action) As String
+        Dim opened As String = Path.Combine(Path.GetTempPath(), "darkowl-opened-" & Guid.NewGuid().ToString("N"))
+        Dim script As String = opened & ".sh"
+        File.WriteAllText(script, "echo ""$1"" > """ & opened & ".part"" && mv """ & opened & ".part"" """ & opened & """" & vbLf)
+        Environment.SetEnvironmentVariable("BROWSER", "sh " & script)
+        body()
+        WaitFor(Function() File.Exists(opened))
+        Return If(File.Exists(opened), File.ReadAllText(opened).TrimEnd(), "")
     End Function
 
     ''' <summary>
