@@ -23,6 +23,7 @@ Public Class MainFormTests
                 Dim main As MainForm = Nothing
                 Dim started As String = TraceOf(Sub() main = StartProgram())
 
+                Assert.Equal(New Size(271, 176), main.ClientSize)
                 Assert.Equal(ColorTranslator.FromHtml("#000040"), main.BackColor)
                 Assert.Equal(Color.RoyalBlue, main.uibtnStop.FlatAppearance.BorderColor)
                 Assert.Equal("Midnight Glow", Settings.LastKnownThemeName)
