@@ -207,8 +207,8 @@ Friend Module ProgramHelper
         File.WriteAllText(script, "echo ""$1"" > """ & opened & ".part"" && mv """ & opened & ".part"" """ & opened & """" & vbLf)
         Environment.SetEnvironmentVariable("BROWSER", "sh " & script)
         body()
-        WaitFor(Function() File.Exists(opened))
-        Return If(File.Exists(opened), File.ReadAllText(opened).TrimEnd(), "")
+        If Not WaitFor(Function() File.Exists(opened)) Then Return ""
+        Return File.ReadAllText(opened).TrimEnd()
     End Function
 
     ''' <summary>
