@@ -241,6 +241,8 @@ Public Class MainForm
         uilblClockHoursMinutes.BackColor = Color.Transparent
         uilblClockAMPM.BackColor = Color.Transparent
         uilblClockSeconds.BackColor = Color.Transparent
+        ' Mono draws right-aligned text at the label's edge, under the seconds label that overlaps it by 6 px.
+        uilblClockHoursMinutes.Padding = New Padding(0, 0, 6, 0)
 
         sLastKnownTheme = My.Settings.LastKnownThemeName
 

@@ -36,6 +36,18 @@ Public Class MainFormTests
                 Dim seconds As String = main.uilblClockSeconds.Text
                 Assert.True(WaitFor(Function() main.uilblClockSeconds.Text <> seconds, 3))
                 Assert.Equal(Format(Now, "ss"), main.uilblClockSeconds.Text)
+
+                ' The seconds label lies over the right end of the minutes label: no digit may reach under it.
+                Dim clock As Label = main.uilblClockHoursMinutes
+                clock.Text = "9:47"
+                Using drawn As New Bitmap(clock.Width, clock.Height)
+                    clock.DrawToBitmap(drawn, New Rectangle(Point.Empty, drawn.Size))
+                    For x As Integer = main.uilblClockSeconds.Left - clock.Left To clock.Width - 1
+                        For y As Integer = 0 To clock.Height - 1
+                            Assert.NotEqual(clock.ForeColor.ToArgb(), drawn.GetPixel(x, y).ToArgb())
+                        Next
+                    Next
+                End Using
             End Sub)
     End Sub
 
