@@ -323,8 +323,9 @@ Public Class AlarmsForm
                 Dim asdm As New AlarmDataManager
                 ' This loads into MainForm.Alarms, which the list is rebuilt from below.
                 asdm.OpenAlarmList(MainForm.Alarms, FileName)
-                SetFormForIdle()
                 RefreshAlarmList()
+                If uilstAlarms.Items.Count = 0 Then SelectedAlarm = -1
+                SetFormForIdle()
                 If uilstAlarms.Items.Count > 0 Then
                     uilstAlarms.Items(0).Selected = True
                     uilstAlarms.Select()
@@ -395,8 +396,10 @@ Public Class AlarmsForm
             ' check for a local icon
             If IO.File.Exists(imgPath) Then
 
-                ' valid local path
+                ' valid local path; the image it replaces is then freed, which releases its file
+                Dim previous As Image = uipicIcon.Image
                 uipicIcon.Image = Image.FromFile(imgPath)
+                If previous IsNot Nothing Then previous.Dispose()
 
             Else
 

@@ -59,6 +59,8 @@ Public Class LanguageDataManager
             Case s.GetType.ToString
               s = CType(frm.MainMenuStrip.Items(i), ToolStripMenuItem)
               ResetControlLanguage(s)
+            Case GetType(ToolStripButton).ToString
+              ResetControlLanguage(CType(frm.MainMenuStrip.Items(i), ToolStripButton))
           End Select
         Next
       End If
@@ -181,8 +183,8 @@ Public Class LanguageDataManager
             ApplyToControl(frm.Name, c, tip)
         End Select
       Next
-      ' Only ToolStripMenuItem entries of the main menu are handled here. Their drop-down items
-      ' are handled recursively.
+      ' ToolStripMenuItem and ToolStripButton entries of the main menu are handled here. Menu
+      ' items' drop-down items are handled recursively.
       If frm.MainMenuStrip IsNot Nothing Then
         For i As Integer = 0 To frm.MainMenuStrip.Items.Count - 1
           Dim t As New ToolStripMenuItem
@@ -190,6 +192,8 @@ Public Class LanguageDataManager
             Case t.GetType.ToString
               t = CType(frm.MainMenuStrip.Items(i), ToolStripMenuItem)
               ApplyToControl(frm.Name, t)
+            Case GetType(ToolStripButton).ToString
+              ApplyToControl(frm.Name, CType(frm.MainMenuStrip.Items(i), ToolStripButton))
           End Select
         Next
       End If
@@ -284,10 +288,9 @@ Public Class LanguageDataManager
   Private Shared Function GetModification(ByVal FormName As String, ByVal Target As String) As Modification
     For x As Integer = 0 To Modifications.Count - 1
       Dim mod1 As Modification = CType(Modifications.Item(x), Modification)
-      ' The entry's target only has to contain the control name, ignoring case, and the first such
-      ' entry in file order wins. So an entry for "Label10" listed before "Label1" is also used
-      ' for a control named "Label1".
-      If mod1.Target.ToLower.Contains(Target.ToLower) And mod1.Form.ToLower = FormName.ToLower Then
+      ' The entry's target must equal the control name, ignoring case, and the first such entry in
+      ' file order wins.
+      If mod1.Target.ToLower = Target.ToLower And mod1.Form.ToLower = FormName.ToLower Then
         Return mod1
       End If
     Next
@@ -306,8 +309,8 @@ Public Class LanguageDataManager
       Dim node As XmlNode = xml.DocumentElement
 
       For i As Integer = 0 To node.ChildNodes.Count - 1
-        ' These are reset once per form, not per element. An element with no name or tooltip
-        ' attribute reuses the values from the previous element of the same form.
+        ' A comment under the root has no attributes and holds no form.
+        If node.ChildNodes(i).NodeType <> XmlNodeType.Element Then Continue For
         Dim s1, s2, s3, s4 As String
         s1 = "" : s2 = "" : s3 = "" : s4 = ""
 
@@ -333,6 +336,8 @@ Public Class LanguageDataManager
             ' goes only by form and name.
             Case "control", "menuitem", "toolbutton" 'tag element
               '  <control>, <menuitem>, <toolbutton>
+              ' An element with no name or tooltip attribute leaves them empty.
+              s2 = "" : s4 = ""
               For a As Integer = 0 To nname.Attributes.Count - 1 'tag attributes
                 Dim xnode = nname.Attributes(a)
                 Dim att As String = xnode.Name.ToString.ToLower
@@ -394,9 +399,9 @@ Public Class LanguageDataManager
         End With
       End Using
     Catch ex As Exception
-      ' Errors here only reach debug output. The caller gets no message and may be left with a
-      ' partial file.
-      Debug.WriteLine("(SaveDefaultLanguageXML; error:" & ex.Message & "")
+      ' Errors here go to the log. The caller gets no message and may be left with a partial file.
+      System.Diagnostics.Trace.WriteLine(ex.ToString & vbNewLine & vbTab & "path=" & sPath)
+      System.Diagnostics.Trace.Flush()
     End Try
   End Sub
   ''' <summary>

@@ -17,7 +17,7 @@ Public Class MainForm
 
     Private AcceptableIdleIcons() As String
 
-    Private FormTheme As Theme
+    Private FormTheme As New Theme
     Const DEFAULT_THEME_NAME As String = "Midnight Glow"
     Private Default_Form_Size As Size
 
@@ -27,6 +27,10 @@ Public Class MainForm
     ''' This is the fade state set by PlayAlarm and advanced one step per ClockTimer tick.
     ''' </summary>
     Private FadeCurrentVolume As Decimal, FadeIntervals As Integer, FadeVolumeStep As Decimal
+    ''' <summary>
+    ''' The time of the last ClockTimer tick; alarms due after it fire on the next tick.
+    ''' </summary>
+    Private LastClockTick As Date = Now
 
     ''' <summary>
     ''' Sets the program's folders after the controls are built. Every folder ends with a
@@ -362,6 +366,7 @@ Public Class MainForm
         End If
     End Sub
     Private Sub ClockTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClockTimer.Tick
+        Dim TickTime As Date = Now
         uilblClockAMPM.Text = Format(Now, "tt")
         uilblClockHoursMinutes.Text = Format(Now, "h:mm")
         uilblClockSeconds.Text = Format(Now, "ss")
@@ -371,13 +376,17 @@ Public Class MainForm
                 Dim UIAlarm As Alarm
                 UIAlarm = CType(Alarms.Item(idx), Alarm)
                 ' Alarms match on the time of day only, to the second, so the date part of
-                ' Alarm.Time is ignored. An alarm fires on any tick whose formatted time equals
-                ' its own. Example: 7:30:00 AM matches every day.
-                If Format(Now, "h:mm:ss tt") = Format(UIAlarm.Time, "h:mm:ss tt") Then
+                ' Alarm.Time is ignored. An alarm fires on the first tick at or after its latest
+                ' second, so a second that a late tick passes over still counts. Example: 7:30:00
+                ' AM matches every day.
+                Dim Due As Date = TickTime.Date.AddSeconds(Int(UIAlarm.Time.TimeOfDay.TotalSeconds))
+                If Due > TickTime Then Due = Due.AddDays(-1)
+                If Due > LastClockTick Then
                     PlayAlarm(idx)
                 End If
             Next
         End If
+        LastClockTick = TickTime
 
 
         ' Once the fade is over, the volume is snapped to the target on every tick. This also
@@ -419,7 +428,10 @@ Public Class MainForm
                 ' then a message if the name is not empty. An empty name leaves the current
                 ' picture.
                 If File.Exists(IconsPath & UIAlarm.Icon) Then
+                    ' The image it replaces is then freed, which releases its file.
+                    Dim previous As Image = uipicIcon.Image
                     uipicIcon.Image = System.Drawing.Image.FromFile(IconsPath & UIAlarm.Icon)
+                    If previous IsNot Nothing Then previous.Dispose()
                 ElseIf UIAlarm.Icon.Contains("http://") Then
                     uipicIcon.ImageLocation = UIAlarm.Icon
                 ElseIf UIAlarm.Icon <> String.Empty Then
@@ -506,11 +518,13 @@ Public Class MainForm
         LanguageDataManager.ApplyLanguage(As_Form, As_Form.ToolTip1)
 
         As_Form.ShowDialog()
+        As_Form.Dispose()
     End Sub
     Private Sub uibtnOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uibtnOptions.Click
         Dim O_Form As New OptionsForm
         LanguageDataManager.ApplyLanguage(O_Form, O_Form.ToolTip1)
         O_Form.ShowDialog()
+        O_Form.Dispose()
     End Sub
     Private Sub uibtnClearAlerts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uibtnClearAlerts.Click
         uitxtMessages.Clear()

@@ -93,12 +93,15 @@ Partial Public Class OptionsForm
                 Dim bgFiles = New String() {"bg.png", "bg.jpg", "bg.gif", "background.png", "background.jpg", "background.gif"}
                 Dim bgFile As String = DataManager.GetAcceptablePath(bgPath, bgFiles)
                 ' An empty result means no candidate was found. The preview is cleared so the
-                ' previous theme's image does not remain.
+                ' previous theme's image does not remain; that image is then freed, releasing its
+                ' file.
+                Dim previous As Image = uipnlFormPreview.BackgroundImage
                 If bgFile = "" Then
                     uipnlFormPreview.BackgroundImage = Nothing
                 Else
                     uipnlFormPreview.BackgroundImage = Image.FromFile(bgFile)
                 End If
+                If previous IsNot Nothing Then previous.Dispose()
             Else
                 uichkUseBGImage.Checked = False
                 uipnlFormPreview.BackgroundImage = Nothing
@@ -421,12 +424,17 @@ Partial Public Class OptionsForm
                                                Path.DirectorySeparatorChar & _
                                                imgFiles(i)
                         If File.Exists(bgPath) Then
+                            ' The image it replaces is then freed, which releases its file.
+                            Dim previous As Image = uipnlFormPreview.BackgroundImage
                             uipnlFormPreview.BackgroundImage = Image.FromFile(bgPath)
+                            If previous IsNot Nothing Then previous.Dispose()
                         End If
                     Next
                 End If
             Else
+                Dim previous As Image = uipnlFormPreview.BackgroundImage
                 uipnlFormPreview.BackgroundImage = Nothing
+                If previous IsNot Nothing Then previous.Dispose()
             End If
         Catch ex As Exception
             Trace.WriteLine(ex.ToString)

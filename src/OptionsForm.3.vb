@@ -97,6 +97,7 @@ Partial Public Class OptionsForm
                 .Controls.Add(picActive)
                 ' Modal, so this handler does not return until the preview window is closed.
                 .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             Trace.WriteLine(ex.ToString)
@@ -224,6 +225,8 @@ Partial Public Class OptionsForm
                 If File.Exists(path) Then
                     LanguageDataManager.LoadLangageXML(path)
                     LanguageDataManager.ApplyLanguage(Me, ToolTip1)
+                    ' The alarm list dialog takes the language each time it opens.
+                    LanguageDataManager.ApplyLanguage(MainForm, MainForm.ToolTip1)
                     My.Settings.LastKnownLanguage = language
                     My.Settings.Save()
 

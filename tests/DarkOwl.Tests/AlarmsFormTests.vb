@@ -131,9 +131,16 @@ Public Class AlarmsFormTests
                         form.SaveListToolStripMenuItem.PerformClick()
                         Assert.Contains("<message>Later</message>", File.ReadAllText(folder & "week.xml"))
 
+                        ' The buttons follow the list just opened, not the one shown before it.
+                        Dim manager As New AlarmDataManager
+                        manager.SaveAlarmList(New ArrayList, folder & "empty.xml")
+                        InDialog(Sub() form.OpenListToolStripMenuItem.PerformClick(), Sub(dialog) ChooseFile(dialog, folder & "empty.xml"))
+                        Assert.Equal(0, form.uilstAlarms.Items.Count)
+                        Assert.False(form.uibtnEdit.Enabled)
                         InDialog(Sub() form.OpenListToolStripMenuItem.PerformClick(), Sub(dialog) ChooseFile(dialog, handWritten))
                         Assert.Equal("weekend.xml", form.FileToolStripStatusLabel.Text)
                         Assert.Equal(1, form.uilstAlarms.Items.Count)
+                        Assert.True(form.uibtnEdit.Enabled And form.uibtnDelete.Enabled)
                         Assert.Equal({"10:15:00 AM", "Brunch", "song.mp3", "NoRepeat"}, Row(form, 0))
                         Assert.Equal("Brunch", CType(main.Alarms.Item(0), Alarm).Message)
 

@@ -89,6 +89,19 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub AlarmFiresWhenTheClockTicksPastItsSecond()
+        OnFormsThread(
+            Sub()
+                Dim main As MainForm = StartProgram()
+                main.Alarms.Add(AlarmIn(1, "bell.png", Alarm.RepeatMode.NoRepeat, 100, 0))
+                ' The window is busy until after the alarm's second, so no tick falls in it.
+                Threading.Thread.Sleep(2500)
+                Assert.True(WaitFor(Function() main.uitxtMusicName.Text <> ""))
+                Assert.StartsWith("Wake up bell.png", main.uitxtMessages.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub StopEndsMusicAndBringsBackIdleIcon()
         OnFormsThread(
             Sub()

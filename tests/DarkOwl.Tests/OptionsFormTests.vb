@@ -71,25 +71,29 @@ Public Class OptionsFormTests
             Sub()
                 Dim french As String = ProgramFolder & "languages/French.xml"
                 File.WriteAllText(french,
-                    "<language><form name=""OptionsForm"">" &
+                    "<language><!-- Français --><form name=""OptionsForm"">" &
                     "<control Name=""uibtnLoadLanguage"" ToolTip=""Charger\nla langue"">&amp;Charger</control>" &
-                    "<control Name=""GeneralTabPage"">Général</control></form></language>")
+                    "<control Name=""GeneralTabPage"">Général</control></form>" &
+                    "<form name=""MainForm""><control Name=""uibtnAlarmList"">&amp;Alarmes</control></form></language>")
                 Dim main As MainForm = StartProgram()
                 WithOptions(main,
                     Sub(options)
                         ShowTab(options.LanguageTabPage)
                         Assert.Equal({"<default>", "French", "default"}, options.uilstLanguages.Items.Cast(Of String)().OrderBy(Function(s) s, StringComparer.Ordinal))
                         options.uilstLanguages.SelectedItem = "French"
-                        options.uibtnLoadLanguage.PerformClick()
+                        ' No error box: the comment under the root is passed over.
+                        InDialog(Sub() options.uibtnLoadLanguage.PerformClick())
                         Assert.Equal("&Charger", options.uibtnLoadLanguage.Text)
                         Assert.Equal("Charger" & vbCrLf & "la langue", options.ToolTip1.GetToolTip(options.uibtnLoadLanguage))
                         Assert.Equal("Général", options.GeneralTabPage.Text)
+                        Assert.Equal("&Alarmes", main.uibtnAlarmList.Text)
                         Assert.Equal("French.xml", Settings.LastKnownLanguage)
 
                         options.uilstLanguages.SelectedItem = "<default>"
                         options.uibtnLoadLanguage.PerformClick()
                         Assert.Equal("&Load", options.uibtnLoadLanguage.Text)
                         Assert.Equal("General", options.GeneralTabPage.Text)
+                        Assert.Equal("&Alarm List", main.uibtnAlarmList.Text)
                         Assert.Equal("<default>", Settings.LastKnownLanguage)
 
                         File.Copy(french, ProgramFolder & "languages/Deutsch.xml")
@@ -111,11 +115,15 @@ Public Class OptionsFormTests
             Sub()
                 File.WriteAllText(ProgramFolder & "languages/French.xml",
                     "<language><form name=""MainForm"">" &
-                    "<control Name=""uibtnAlarmList"" ToolTip=""Ouvrir la liste"">&amp;Alarmes</control></form></language>")
+                    "<control Name=""uibtnAlarmList"" ToolTip=""Ouvrir la liste"">&amp;Alarmes</control></form>" &
+                    "<form name=""AlarmsForm""><control Name=""uilblTimeHours"">Heures</control><control Name=""uilblTime"">Heure :</control></form></language>")
                 Settings.LastKnownLanguage = "French.xml"
                 Dim main As MainForm = StartProgram()
                 Assert.Equal("&Alarmes", main.uibtnAlarmList.Text)
                 Assert.Equal("Ouvrir la liste", main.ToolTip1.GetToolTip(main.uibtnAlarmList))
+                ' Each control takes the entry of its own name, not one whose name holds it.
+                InDialog(Sub() main.uibtnAlarmList.PerformClick(),
+                         Sub(dialog) Assert.Equal({"Heure :", "Heures"}, {CType(dialog, AlarmsForm).uilblTime.Text, CType(dialog, AlarmsForm).uilblTimeHours.Text}))
                 Assert.False(File.Exists(ProgramFolder & "languages/default.xml"))
             End Sub)
     End Sub
@@ -163,6 +171,12 @@ Public Class OptionsFormTests
                         Assert.True(options.uichkUseBGImage.Checked)
                         Assert.NotNull(options.uipnlFormPreview.BackgroundImage)
                         Assert.Equal(ColorTranslator.FromHtml("#003344"), options.uibtnStopPreview.BackColor)
+
+                        ' Selecting again frees the preview image it replaces, releasing its file.
+                        Dim earlier As Image = options.uipnlFormPreview.BackgroundImage
+                        options.uibtnSelectTheme.PerformClick()
+                        Assert.Throws(Of ArgumentException)(Function() earlier.Width)
+                        Assert.Equal(40, options.uipnlFormPreview.BackgroundImage.Width)
                     End Sub)
                 Assert.Equal("Ocean", Settings.LastKnownThemeName)
 

@@ -77,7 +77,10 @@ Friend Module ProgramHelper
         SavePicture(ProgramFolder & "icons/idle.png", 20, Color.Gray)
         SavePicture(ProgramFolder & "icons/bell.png", 30, Color.Orange)
         File.WriteAllText(ProgramFolder & "music/song.mp3", "music")
-        Settings.Reset()
+        ' Mono's Settings.Reset() keeps values that a run before this one saved.
+        For Each setting As Configuration.SettingsProperty In Settings.Properties
+            Settings(setting.Name) = Convert.ChangeType(setting.DefaultValue, setting.PropertyType)
+        Next
         LanguageDataManager.Modifications.Clear()
     End Sub
 
@@ -109,9 +112,7 @@ Friend Module ProgramHelper
     End Sub
 
     ''' <summary>
-    ''' Handles events until done says so; False when it has not after timeout seconds. The short
-    ''' sleep keeps the clock's timer on time: each tick is due a full interval after the last one
-    ''' ran, and a late tick can pass over an alarm's second.
+    ''' Handles events until done says so; False when it has not after timeout seconds.
     ''' </summary>
     Friend Function WaitFor(ByVal done As Func(Of Boolean), Optional ByVal timeout As Double = 5) As Boolean
         Dim until As Date = Now.AddSeconds(timeout)
