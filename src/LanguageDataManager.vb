@@ -311,8 +311,8 @@ Public Class LanguageDataManager
       For i As Integer = 0 To node.ChildNodes.Count - 1
         ' A comment under the root has no attributes and holds no form.
         If node.ChildNodes(i).NodeType <> XmlNodeType.Element Then Continue For
-        Dim s1, s2, s3, s4 As String
-        s1 = "" : s2 = "" : s3 = "" : s4 = ""
+        Dim formName, target, text, tip As String
+        formName = "" : target = "" : text = "" : tip = ""
 
         'tag attributes
         For a As Integer = 0 To node.ChildNodes(i).Attributes.Count - 1
@@ -323,41 +323,41 @@ Public Class LanguageDataManager
           DataManager.RemoveSpecialCharacters(xatt)
           Select Case xatt
             Case "name"
-              s1 = xa.InnerText
+              formName = xa.InnerText
             Case Else : Continue For
           End Select
         Next
         For n As Integer = 0 To node.ChildNodes(i).ChildNodes.Count - 1
-          Dim nname As XmlNode = node.ChildNodes(i).ChildNodes(n)
-          Dim nod As String = nname.Name.ToString.ToLower
-          DataManager.RemoveSpecialCharacters(nod)
-          Select Case nod 'element
+          Dim entry As XmlNode = node.ChildNodes(i).ChildNodes(n)
+          Dim entryName As String = entry.Name.ToString.ToLower
+          DataManager.RemoveSpecialCharacters(entryName)
+          Select Case entryName 'element
             ' The three element kinds are stored the same way. The kind is not kept, and lookup
             ' goes only by form and name.
             Case "control", "menuitem", "toolbutton" 'tag element
               '  <control>, <menuitem>, <toolbutton>
               ' An element with no name or tooltip attribute leaves them empty.
-              s2 = "" : s4 = ""
-              For a As Integer = 0 To nname.Attributes.Count - 1 'tag attributes
-                Dim xnode = nname.Attributes(a)
-                Dim att As String = xnode.Name.ToString.ToLower
+              target = "" : tip = ""
+              For a As Integer = 0 To entry.Attributes.Count - 1 'tag attributes
+                Dim xa = entry.Attributes(a)
+                Dim att As String = xa.Name.ToString.ToLower
                 DataManager.RemoveSpecialCharacters(att)
                 Select Case att
                   Case "name", "id"
                     ' element attributes
                     ' name=
-                    s2 = xnode.InnerText
+                    target = xa.InnerText
                   Case "tooltip", "tool", "tip"
                     ' tooltip=
-                    s4 = xnode.InnerText
+                    tip = xa.InnerText
                   Case Else : Continue For
                 End Select
               Next
               ' element
-              s3 = nname.InnerText
+              text = entry.InnerText
               ' Form name, target, text and tooltip, in the order the Modification constructor
               ' expects.
-              Modifications.Add(New Modification(s1, s2, s3, s4))
+              Modifications.Add(New Modification(formName, target, text, tip))
             Case Else 'element
               ' <!--commented-->
               Continue For

@@ -50,23 +50,23 @@ Partial Public Class OptionsForm
                 .BackgroundImage = uipnlFormPreview.BackgroundImage
 
                 'Create buttons
-                Dim bNew1 As New Button, bNew2 As New Button, bNew3 As New Button, bNew4 As New Button
+                Dim newBtnStop As New Button, newBtnAlarmList As New Button, newBtnOptions As New Button, newBtnClearAlerts As New Button
                 ' Layout (font, text, size, location, flat style, alignment) comes from the live
                 ' MainForm control, while colors come from the matching preview control on this
                 ' form. The mock window shows the real layout in the theme being edited.
-                CreateButtonPreview(bNew1, MainForm.uibtnStop, uibtnStopPreview)
-                CreateButtonPreview(bNew2, MainForm.uibtnAlarmList, uibtnAlarmListPreview)
-                CreateButtonPreview(bNew3, MainForm.uibtnOptions, uibtnOptionsPreview)
-                CreateButtonPreview(bNew4, MainForm.uibtnClearAlerts, uibtnClearAlertsPreview)
+                CreateButtonPreview(newBtnStop, MainForm.uibtnStop, uibtnStopPreview)
+                CreateButtonPreview(newBtnAlarmList, MainForm.uibtnAlarmList, uibtnAlarmListPreview)
+                CreateButtonPreview(newBtnOptions, MainForm.uibtnOptions, uibtnOptionsPreview)
+                CreateButtonPreview(newBtnClearAlerts, MainForm.uibtnClearAlerts, uibtnClearAlertsPreview)
 
                 'Create textboxes
-                Dim tbxNew1 As New TextBox, tbxNew2 As New TextBox
-                CreateTextBoxPreview(tbxNew1, MainForm.uitxtMusicName, uitxtMusicNamePreview)
+                Dim newTxtMusicName As New TextBox, newTxtMessages As New TextBox
+                CreateTextBoxPreview(newTxtMusicName, MainForm.uitxtMusicName, uitxtMusicNamePreview)
                 ' This must follow CreateTextBoxPreview, because SetGeneralPreview copies the
                 ' source Text and would overwrite the sample.
-                tbxNew1.Text = "TestMusicName.mp3"
-                CreateTextBoxPreview(tbxNew2, MainForm.uitxtMessages, uitxtMessagesPreview)
-                tbxNew2.Text = "Test alarm message"
+                newTxtMusicName.Text = "TestMusicName.mp3"
+                CreateTextBoxPreview(newTxtMessages, MainForm.uitxtMessages, uitxtMessagesPreview)
+                newTxtMessages.Text = "Test alarm message"
 
                 'Create labels
                 Dim newLblHoursMinutes As New Label, newLblSeconds As New Label, newLblAMPM As New Label
@@ -85,12 +85,12 @@ Partial Public Class OptionsForm
                     .Size = MainForm.uipicIcon.Size
                 End With
 
-                .Controls.Add(bNew1)
-                .Controls.Add(bNew2)
-                .Controls.Add(bNew3)
-                .Controls.Add(bNew4)
-                .Controls.Add(tbxNew1)
-                .Controls.Add(tbxNew2)
+                .Controls.Add(newBtnStop)
+                .Controls.Add(newBtnAlarmList)
+                .Controls.Add(newBtnOptions)
+                .Controls.Add(newBtnClearAlerts)
+                .Controls.Add(newTxtMusicName)
+                .Controls.Add(newTxtMessages)
                 .Controls.Add(newLblHoursMinutes)
                 .Controls.Add(newLblSeconds)
                 .Controls.Add(newLblAMPM)

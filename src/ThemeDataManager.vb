@@ -176,16 +176,16 @@ Public Class ThemeDataManager
                                 Case "fontsize", "pt" : Single.TryParse(current.InnerText, textbox.FontSize)
                                 Case "backcolor", "backcolour" : textbox.BackColor = current.InnerText
                                 Case "textcolor", "textcolour" : textbox.TextColor = current.InnerText
-                                Case "width" : Integer.TryParse(current.InnerText, x)
-                                Case "height" : Integer.TryParse(current.InnerText, y)
-                                Case "locationx", "x" : If Integer.TryParse(current.InnerText, width_) = False Then width_ = -1
-                                Case "locationy", "y" : If Integer.TryParse(current.InnerText, height_) = False Then height_ = -1
+                                Case "width" : Integer.TryParse(current.InnerText, width_)
+                                Case "height" : Integer.TryParse(current.InnerText, height_)
+                                Case "locationx", "x" : If Integer.TryParse(current.InnerText, x) = False Then x = -1
+                                Case "locationy", "y" : If Integer.TryParse(current.InnerText, y) = False Then y = -1
                             End Select
                         Next
-                        If x <= -1 Then x = -1
-                        If y <= -1 Then y = -1
-                        textbox.Size = New Size(x, y)
-                        textbox.Location = New Point(width_, height_)
+                        If width_ <= -1 Then width_ = -1
+                        If height_ <= -1 Then height_ = -1
+                        textbox.Size = New Size(width_, height_)
+                        textbox.Location = New Point(x, y)
                         ' A text box whose name matches no case here is parsed and then dropped.
                         Select Case sName
                             Case "music", "musicname", "uitxtmusicname" : myTheme.MusicTextBoxStyle = textbox
