@@ -23,7 +23,7 @@ Public Class AlarmDataManager
             For a As Integer = 0 To x_node.ChildNodes.Count - 1
                 ' Names match in any letter case; other children are skipped, and the root
                 ' element's name is not checked.
-                If x_node.ChildNodes(a).Name.ToString().ToLower() = "alarm" Then
+                If x_node.ChildNodes(a).Name.ToLower() = "alarm" Then
                     ' child node is an "alarm" node
                     ' time, message, sound, icon, repeat
                     Dim new_alarm As New Alarm
@@ -37,7 +37,7 @@ Public Class AlarmDataManager
 
                     For b As Integer = 0 To x_node.ChildNodes(a).ChildNodes.Count - 1
                         Dim alarmChildNode As XmlNode = x_node.ChildNodes(a).ChildNodes(b)
-                        Dim sChildNodeName As String = alarmChildNode.Name.ToString().ToLower()
+                        Dim sChildNodeName As String = alarmChildNode.Name.ToLower()
                         ' The cases below are hyphen-free, while SaveAlarmList writes names like
                         ' "repeat-mode"; unless they reduce to these here, they match no case.
                         DataManager.RemoveSpecialCharacters(sChildNodeName)

@@ -158,7 +158,7 @@ Public Class AlarmsForm
             ' a standard date pattern.
             uinudMinutes.Value = CDec(Format(currentAlarm.Time, "%m"))
             uinudSeconds.Value = CDec(Format(currentAlarm.Time, "%s"))
-            If Format(currentAlarm.Time, "tt").ToString.ToUpper = "AM" Then
+            If Format(currentAlarm.Time, "tt").ToUpper = "AM" Then
                 ' uidudAMPM items are ordered PM, AM, so index 1 is AM and index 0 is PM.
                 uidudAMPM.SelectedIndex = 1
             Else
@@ -407,9 +407,7 @@ Public Class AlarmsForm
                 If uicmbIcon.Text.StartsWith("http://") Then
 
                     ' valid web path; can throw exception
-                    Dim imageLocation As String = uicmbIcon.Text
-                    imageLocation = imageLocation.Trim
-                    uipicIcon.ImageLocation = imageLocation
+                    uipicIcon.ImageLocation = uicmbIcon.Text.Trim
 
                 Else
                     ' Clears the preview so an earlier icon does not stay visible for text that

@@ -54,10 +54,9 @@ Public Class LanguageDataManager
       Next
       If frm.MainMenuStrip IsNot Nothing Then
         For i As Integer = 0 To frm.MainMenuStrip.Items.Count - 1
-          Dim s As New ToolStripMenuItem
           Select Case frm.MainMenuStrip.Items(i).GetType.ToString
-            Case s.GetType.ToString
-              s = CType(frm.MainMenuStrip.Items(i), ToolStripMenuItem)
+            Case GetType(ToolStripMenuItem).ToString
+              Dim s As ToolStripMenuItem = CType(frm.MainMenuStrip.Items(i), ToolStripMenuItem)
               ResetControlLanguage(s)
             Case GetType(ToolStripButton).ToString
               ResetControlLanguage(CType(frm.MainMenuStrip.Items(i), ToolStripButton))
@@ -79,22 +78,20 @@ Public Class LanguageDataManager
           ' The Tag holds the built-in caption and tooltip as "text`tip". Anything after a second
           ' backtick is ignored.
           Dim sp() As String = Split(ctrl.Tag.ToString, "`")
-          Dim t As String = CStr(DataManager.ReplaceEscapedCharacters(sp(0), False))
-          Dim n As String = CStr(DataManager.ReplaceEscapedCharacters(sp(1), False))
+          Dim t As String = DataManager.ReplaceEscapedCharacters(sp(0), False)
+          Dim n As String = DataManager.ReplaceEscapedCharacters(sp(1), False)
           ctrl.Text = t
           If n <> "" Then tip.SetToolTip(ctrl, n)
         End If
       End If
-      Dim ts As New ToolStrip
       Select Case ctrl.GetType.ToString
-        Case ts.GetType.ToString
-          ts = CType(ctrl, ToolStrip)
+        Case GetType(ToolStrip).ToString
+          Dim ts As ToolStrip = CType(ctrl, ToolStrip)
           If ts.Items.Count > 0 Then
             For i As Integer = 0 To ts.Items.Count - 1
-              Dim tb As New ToolStripButton
               Select Case ts.Items(i).GetType.ToString
-                Case tb.GetType.ToString
-                  tb = CType(ts.Items(i), ToolStripButton)
+                Case GetType(ToolStripButton).ToString
+                  Dim tb As ToolStripButton = CType(ts.Items(i), ToolStripButton)
                   ResetControlLanguage(tb)
               End Select
             Next
@@ -115,18 +112,17 @@ Public Class LanguageDataManager
       If Not item.Tag = Nothing Then
         If item.Tag.ToString.Contains("`") Then
           Dim sp() As String = Split(item.Tag.ToString, "`")
-          Dim t As String = CStr(DataManager.ReplaceEscapedCharacters(sp(0), False))
-          Dim n As String = CStr(DataManager.ReplaceEscapedCharacters(sp(1), False))
+          Dim t As String = DataManager.ReplaceEscapedCharacters(sp(0), False)
+          Dim n As String = DataManager.ReplaceEscapedCharacters(sp(1), False)
           item.Text = t
           If n <> "" Then item.ToolTipText = n
         End If
       End If
       If item.HasDropDownItems Then
         For s As Integer = 0 To item.DropDownItems.Count - 1
-          Dim i As New ToolStripMenuItem
           Select Case item.DropDownItems(s).GetType.ToString
-            Case i.GetType.ToString
-              i = CType(item.DropDownItems(s), ToolStripMenuItem)
+            Case GetType(ToolStripMenuItem).ToString
+              Dim i As ToolStripMenuItem = CType(item.DropDownItems(s), ToolStripMenuItem)
               ResetControlLanguage(i)
           End Select
         Next
@@ -141,8 +137,8 @@ Public Class LanguageDataManager
       If Not item.Tag = Nothing Then
         If item.Tag.ToString.Contains("`") Then
           Dim sp() As String = Split(item.Tag.ToString, "`")
-          Dim t As String = CStr(DataManager.ReplaceEscapedCharacters(sp(0), False))
-          Dim n As String = CStr(DataManager.ReplaceEscapedCharacters(sp(1), False))
+          Dim t As String = DataManager.ReplaceEscapedCharacters(sp(0), False)
+          Dim n As String = DataManager.ReplaceEscapedCharacters(sp(1), False)
           item.Text = t
           If n <> "" Then item.ToolTipText = n
         End If
@@ -162,19 +158,17 @@ Public Class LanguageDataManager
     Else
       For i As Integer = 0 To frm.Controls.Count - 1
         Dim c As Control = frm.Controls.Item(i)
-        Dim ts As New ToolStrip
         ' Types are matched by exact type name, so subclasses of ToolStrip or ToolStripButton take
         ' the Case Else path. For a top-level ToolStrip only its buttons are translated, not the
         ' strip itself.
         Select Case c.GetType.ToString
-          Case ts.GetType.ToString
-            ts = CType(c, ToolStrip)
+          Case GetType(ToolStrip).ToString
+            Dim ts As ToolStrip = CType(c, ToolStrip)
             If ts.Items.Count > 0 Then
               For t As Integer = 0 To ts.Items.Count - 1
-                Dim tb As New ToolStripButton
                 Select Case ts.Items(t).GetType.ToString
-                  Case tb.GetType.ToString
-                    tb = CType(ts.Items(t), ToolStripButton)
+                  Case GetType(ToolStripButton).ToString
+                    Dim tb As ToolStripButton = CType(ts.Items(t), ToolStripButton)
                     ApplyToControl(frm.Name, tb)
                 End Select
               Next
@@ -187,10 +181,9 @@ Public Class LanguageDataManager
       ' items' drop-down items are handled recursively.
       If frm.MainMenuStrip IsNot Nothing Then
         For i As Integer = 0 To frm.MainMenuStrip.Items.Count - 1
-          Dim t As New ToolStripMenuItem
           Select Case frm.MainMenuStrip.Items(i).GetType.ToString
-            Case t.GetType.ToString
-              t = CType(frm.MainMenuStrip.Items(i), ToolStripMenuItem)
+            Case GetType(ToolStripMenuItem).ToString
+              Dim t As ToolStripMenuItem = CType(frm.MainMenuStrip.Items(i), ToolStripMenuItem)
               ApplyToControl(frm.Name, t)
             Case GetType(ToolStripButton).ToString
               ApplyToControl(frm.Name, CType(frm.MainMenuStrip.Items(i), ToolStripButton))
@@ -210,23 +203,21 @@ Public Class LanguageDataManager
         If mod1.Form <> Nothing Then
           ' Empty text or tooltip in the file leaves the current value alone, so a partial
           ' language file only overrides what it lists.
-          If mod1.NewText <> "" Then ctrl.Text = CStr(DataManager.ReplaceEscapedCharacters(mod1.NewText, False))
-          If mod1.ToolTip <> "" Then tip.SetToolTip(ctrl, CStr(DataManager.ReplaceEscapedCharacters(mod1.ToolTip, False)))
+          If mod1.NewText <> "" Then ctrl.Text = DataManager.ReplaceEscapedCharacters(mod1.NewText, False)
+          If mod1.ToolTip <> "" Then tip.SetToolTip(ctrl, DataManager.ReplaceEscapedCharacters(mod1.ToolTip, False))
         End If
       End If
       If ctrl.HasChildren Then
         For i As Integer = 0 To ctrl.Controls.Count - 1
           Dim c As Control = ctrl.Controls.Item(i)
-          Dim ts As New ToolStrip
           Select Case c.GetType.ToString
-            Case ts.GetType.ToString
-              ts = CType(c, ToolStrip)
+            Case GetType(ToolStrip).ToString
+              Dim ts As ToolStrip = CType(c, ToolStrip)
               If ts.Items.Count > 0 Then
                 For t As Integer = 0 To ts.Items.Count - 1
-                  Dim tb As New ToolStripButton
                   Select Case ts.Items(t).GetType.ToString
-                    Case tb.GetType.ToString
-                      tb = CType(ts.Items(t), ToolStripButton)
+                    Case GetType(ToolStripButton).ToString
+                      Dim tb As ToolStripButton = CType(ts.Items(t), ToolStripButton)
                       ApplyToControl(FormName, tb)
                   End Select
                 Next
@@ -248,16 +239,15 @@ Public Class LanguageDataManager
       If Not item.Tag Is Nothing Then
         Dim mod1 As Modification = GetModification(formName, item.Name)
         If mod1.Form <> Nothing Then
-          If mod1.NewText <> "" Then item.Text = CStr(DataManager.ReplaceEscapedCharacters(mod1.NewText, False))
-          If mod1.ToolTip <> "" Then item.ToolTipText = CStr(DataManager.ReplaceEscapedCharacters(mod1.ToolTip, False))
+          If mod1.NewText <> "" Then item.Text = DataManager.ReplaceEscapedCharacters(mod1.NewText, False)
+          If mod1.ToolTip <> "" Then item.ToolTipText = DataManager.ReplaceEscapedCharacters(mod1.ToolTip, False)
         End If
       End If
       If item.HasDropDownItems Then
         For s As Integer = 0 To item.DropDownItems.Count - 1
-          Dim i As New ToolStripMenuItem
           Select Case item.DropDownItems(s).GetType.ToString
-            Case i.GetType.ToString
-              i = CType(item.DropDownItems(s), ToolStripMenuItem)
+            Case GetType(ToolStripMenuItem).ToString
+              Dim i As ToolStripMenuItem = CType(item.DropDownItems(s), ToolStripMenuItem)
               ApplyToControl(formName, i)
           End Select
         Next
@@ -274,8 +264,8 @@ Public Class LanguageDataManager
       If Not item.Tag Is Nothing Then
         Dim mod1 As Modification = GetModification(formName, item.Name)
         If mod1.Form <> Nothing Then
-          If mod1.NewText <> "" Then item.Text = CStr(DataManager.ReplaceEscapedCharacters(mod1.NewText, False))
-          If mod1.ToolTip <> "" Then item.ToolTipText = CStr(DataManager.ReplaceEscapedCharacters(mod1.ToolTip, False))
+          If mod1.NewText <> "" Then item.Text = DataManager.ReplaceEscapedCharacters(mod1.NewText, False)
+          If mod1.ToolTip <> "" Then item.ToolTipText = DataManager.ReplaceEscapedCharacters(mod1.ToolTip, False)
         End If
       End If
     Catch ex As Exception
@@ -329,7 +319,7 @@ Public Class LanguageDataManager
         Next
         For n As Integer = 0 To node.ChildNodes(i).ChildNodes.Count - 1
           Dim entry As XmlNode = node.ChildNodes(i).ChildNodes(n)
-          Dim entryName As String = entry.Name.ToString.ToLower
+          Dim entryName As String = entry.Name.ToLower
           DataManager.RemoveSpecialCharacters(entryName)
           Select Case entryName 'element
             ' The three element kinds are stored the same way. The kind is not kept, and lookup
@@ -340,7 +330,7 @@ Public Class LanguageDataManager
               target = "" : tip = ""
               For a As Integer = 0 To entry.Attributes.Count - 1 'tag attributes
                 Dim xa = entry.Attributes(a)
-                Dim att As String = xa.Name.ToString.ToLower
+                Dim att As String = xa.Name.ToLower
                 DataManager.RemoveSpecialCharacters(att)
                 Select Case att
                   Case "name", "id"
@@ -414,15 +404,14 @@ Public Class LanguageDataManager
     Next
     If frm.MainMenuStrip IsNot Nothing Then
       For i As Integer = 0 To frm.MainMenuStrip.Items.Count - 1
-        Dim m As New ToolStripMenuItem, t As New ToolStripButton
         Select Case frm.MainMenuStrip.Items(i).GetType.ToString
-          Case m.GetType.ToString
-            m = CType(frm.MainMenuStrip.Items(i), ToolStripMenuItem)
+          Case GetType(ToolStripMenuItem).ToString
+            Dim m As ToolStripMenuItem = CType(frm.MainMenuStrip.Items(i), ToolStripMenuItem)
             WriteLanguageModification(writer, m)
           ' ToolStripButtons placed directly on the main menu strip are exported as toolbutton
           ' elements.
-          Case t.GetType.ToString
-            t = CType(frm.MainMenuStrip.Items(i), ToolStripButton)
+          Case GetType(ToolStripButton).ToString
+            Dim t As ToolStripButton = CType(frm.MainMenuStrip.Items(i), ToolStripButton)
             WriteLanguageModification(writer, t)
         End Select
       Next
@@ -435,23 +424,21 @@ Public Class LanguageDataManager
         .WriteAttributeString("Name", ctrl.Name)
         ' The tooltip attribute is always written, even when empty. On load, an empty tooltip
         ' means "leave unchanged".
-        .WriteAttributeString("ToolTip", CStr(DataManager.ReplaceEscapedCharacters(tip.GetToolTip(ctrl), True)))
+        .WriteAttributeString("ToolTip", DataManager.ReplaceEscapedCharacters(tip.GetToolTip(ctrl), True))
         ' Escaping uses True here and False on load and apply, so texts round-trip through the
         ' file.
-        .WriteString(CStr(DataManager.ReplaceEscapedCharacters(ctrl.Text, True)))
+        .WriteString(DataManager.ReplaceEscapedCharacters(ctrl.Text, True))
         .WriteEndElement()
       End With
     End If
-    Dim s As New ToolStrip
     Select Case ctrl.GetType.ToString
-      Case s.GetType.ToString
-        s = CType(ctrl, ToolStrip)
+      Case GetType(ToolStrip).ToString
+        Dim s As ToolStrip = CType(ctrl, ToolStrip)
         If s.Items.Count > 0 Then
           For i As Integer = 0 To s.Items.Count - 1
-            Dim t As New ToolStripButton
             Select Case s.Items(i).GetType.ToString
-              Case t.GetType.ToString
-                t = CType(s.Items(i), ToolStripButton)
+              Case GetType(ToolStripButton).ToString
+                Dim t As ToolStripButton = CType(s.Items(i), ToolStripButton)
                 WriteLanguageModification(writer, t)
             End Select
           Next
@@ -460,16 +447,14 @@ Public Class LanguageDataManager
     If ctrl.HasChildren Then
       For i As Integer = 0 To ctrl.Controls.Count - 1
         Dim c As Control = ctrl.Controls(i)
-        Dim ts As New ToolStrip
         Select Case c.GetType.ToString
-          Case ts.GetType.ToString
-            ts = CType(c, ToolStrip)
+          Case GetType(ToolStrip).ToString
+            Dim ts As ToolStrip = CType(c, ToolStrip)
             If ts.Items.Count > 0 Then
               For t As Integer = 0 To ts.Items.Count - 1
-                Dim tb As New ToolStripButton
                 Select Case ts.Items(t).GetType.ToString
-                  Case tb.GetType.ToString
-                    tb = CType(ts.Items(t), ToolStripButton)
+                  Case GetType(ToolStripButton).ToString
+                    Dim tb As ToolStripButton = CType(ts.Items(t), ToolStripButton)
                     WriteLanguageModification(writer, tb)
                 End Select
               Next
@@ -492,17 +477,16 @@ Public Class LanguageDataManager
           t = item.ToolTipText
         Else : t = ""
         End If
-        .WriteAttributeString("ToolTip", CStr(DataManager.ReplaceEscapedCharacters(t, True)))
-        .WriteString(CStr(DataManager.ReplaceEscapedCharacters(item.Text.ToString, True)))
+        .WriteAttributeString("ToolTip", DataManager.ReplaceEscapedCharacters(t, True))
+        .WriteString(DataManager.ReplaceEscapedCharacters(item.Text, True))
         .WriteEndElement()
       End With
     End If
     If item.HasDropDownItems Then
       For i As Integer = 0 To item.DropDownItems.Count - 1
-        Dim m As New ToolStripMenuItem
         Select Case item.DropDownItems(i).GetType.ToString
-          Case m.GetType.ToString
-            m = CType(item.DropDownItems(i), ToolStripMenuItem)
+          Case GetType(ToolStripMenuItem).ToString
+            Dim m As ToolStripMenuItem = CType(item.DropDownItems(i), ToolStripMenuItem)
             WriteLanguageModification(writer, m)
         End Select
       Next
@@ -518,8 +502,8 @@ Public Class LanguageDataManager
           t = item.ToolTipText
         Else : t = ""
         End If
-        .WriteAttributeString("ToolTip", CStr(DataManager.ReplaceEscapedCharacters(t, True)))
-        .WriteString(CStr(DataManager.ReplaceEscapedCharacters(item.Text.ToString, True)))
+        .WriteAttributeString("ToolTip", DataManager.ReplaceEscapedCharacters(t, True))
+        .WriteString(DataManager.ReplaceEscapedCharacters(item.Text, True))
         .WriteEndElement()
       End With
     End If

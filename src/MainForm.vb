@@ -60,7 +60,7 @@ Public Class MainForm
 
     Public Sub LoadTheme(ByVal myTheme As Theme)
         Dim sPathToUse As String
-        Dim ApplyBackgroundImage As Boolean, BackgroundImagePath As String, BackgroundImageNames() As String
+        Dim BackgroundImagePath As String, BackgroundImageNames() As String
 
         Try
             'Load Clock
@@ -111,10 +111,7 @@ Public Class MainForm
 
             Me.Size = New Size(DefaultWidth, DefaultHeight)
 
-            ' An unparsable value leaves ApplyBackgroundImage False, so no background image is
-            ' used.
-            Boolean.TryParse(myTheme.UseBackgroundImage, ApplyBackgroundImage)
-            If ApplyBackgroundImage = True Then
+            If myTheme.UseBackgroundImage = True Then
                 BackgroundImagePath = Me.ThemesPath & myTheme.ThemeName & Path.DirectorySeparatorChar
 
                 BackgroundImageNames = New String() {"bg.png", "bg.jpg", "bg.gif", _
@@ -136,7 +133,6 @@ Public Class MainForm
 
             sPathToUse = ThemesPath & myTheme.ThemeName
             Dim acceptable As String
-            acceptable = ""
 
             ' The idle icon is looked up in the theme folder first, then in the shared icons
             ' folder. If neither has one, the picture box takes the message box colour.
@@ -338,8 +334,7 @@ Public Class MainForm
         ThemePath = ThemesPath & DEFAULT_THEME_NAME & Path.DirectorySeparatorChar & DEFAULT_THEME_NAME & ".xml"
         If File.Exists(ThemePath) Then
             Dim ThemeDataManager As New ThemeDataManager
-            Dim Theme As New Theme
-            Theme = ThemeDataManager.GetThemeFromFile(ThemePath)
+            Dim Theme As Theme = ThemeDataManager.GetThemeFromFile(ThemePath)
             OptionsForm.WorkingTheme = Theme
             Me.LoadTheme(Theme)
         End If
@@ -349,7 +344,6 @@ Public Class MainForm
         uitxtMusicName.Clear()
 
         Dim sPathToUse As String, acceptable As String
-        acceptable = ""
 
         sPathToUse = ThemesPath & FormTheme.ThemeName
         acceptable = DataManager.GetAcceptablePath(sPathToUse, AcceptableIdleIcons)
@@ -498,8 +492,6 @@ Public Class MainForm
     Private Sub uibtnAlarmList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uibtnAlarmList.Click
         Dim As_Form As New AlarmsForm
         Dim MusicFiles As ArrayList, IconFiles As ArrayList
-        MusicFiles = New ArrayList
-        IconFiles = New ArrayList
 
         MusicFiles = DataManager.GetFilesFromPath(MusicPath)
         ' The blank first entry lets an alarm have no music.

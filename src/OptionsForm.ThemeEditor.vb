@@ -78,11 +78,7 @@ Partial Public Class OptionsForm
 
             uitxtFormBGColor.Text = WorkingTheme.FormBackgroundColor
 
-            Dim b As Boolean
-            ' CStr turns True into "True" for TryParse. Any value TryParse cannot read leaves b
-            ' False, which means no background image.
-            Boolean.TryParse(CStr(WorkingTheme.UseBackgroundImage), b)
-            If b Then
+            If WorkingTheme.UseBackgroundImage Then
                 ' Changing Checked raises uichkUseBGImage_CheckedChanged, which loads an image by
                 ' its own file list. The assignment below runs after it and sets the final preview
                 ' image.
@@ -159,7 +155,6 @@ Partial Public Class OptionsForm
     ''' </summary>
     Private Sub RefreshWorkingTheme()
 
-        Dim dm As New ThemeDataManager
         Dim stopBtnStyle As New ButtonStyle(uitxtStopBGColor.Text, _
                                             uitxtStopMouseOverBGColor.Text, _
                                             uitxtStopTextColor.Text, _
@@ -216,8 +211,6 @@ Partial Public Class OptionsForm
         WorkingTheme.ClearButtonStyle = clearBtnStyle
         WorkingTheme.MusicTextBoxStyle = musicTextBoxStyle
         WorkingTheme.MessagesTextBoxStyle = messagesTextBoxStyle
-        ' Stored as a Boolean. RefreshThemePreviews reads it back through CStr and
-        ' Boolean.TryParse.
         WorkingTheme.UseBackgroundImage = uichkUseBGImage.Checked
         WorkingTheme.FormBackgroundColor = uitxtFormBGColor.Text
         WorkingTheme.ClockHoursMinutesColor = uitxtClockHoursMinutesTextColor.Text
@@ -332,8 +325,7 @@ Partial Public Class OptionsForm
                 Dim manager As New ThemeDataManager
                 ' ThemesPath is joined without a separator, so it must already end with one.
                 Dim themePath As String = ThemesPath & WorkingTheme.ThemeName
-                Dim filePath As String = ""
-                filePath = DataManager.GetAcceptablePath(themePath, filePaths)
+                Dim filePath As String = DataManager.GetAcceptablePath(themePath, filePaths)
                 If Directory.Exists(themePath) Then
                     ' An empty path means none of the candidate file names was found in the
                     ' folder.

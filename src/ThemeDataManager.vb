@@ -12,21 +12,20 @@ Public Class ThemeDataManager
     ''' </summary>
     Public Function GetThemeFromFile(ByVal sPath As String) As Theme
         Try
-            Dim theXMLPath As String = sPath
             ' Check to see if the file exists
-            If File.Exists(theXMLPath) = False Then
+            If File.Exists(sPath) = False Then
                 Trace.WriteLine("(GetTHemeFromFile; XMLPath doesn't exist)")
                 Trace.Flush()
                 ' This is thrown inside the Try, so it ends up in the Catch below rather than
                 ' reaching the caller.
-                Throw New FileNotFoundException("The XML file wasn't found. Path:" & vbNewLine & theXMLPath)
+                Throw New FileNotFoundException("The XML file wasn't found. Path:" & vbNewLine & sPath)
             End If
             Dim myTheme As New Theme
             Dim theXMLDoc As New XmlDocument
             ' With no resolver, Load does not fetch external DTDs or entities that the file refers
             ' to.
             theXMLDoc.XmlResolver = Nothing
-            theXMLDoc.Load(theXMLPath)
+            theXMLDoc.Load(sPath)
             Dim theElement As XmlNode = theXMLDoc.DocumentElement
             Dim width As Integer = 0
             Dim height As Integer = 0
@@ -35,7 +34,7 @@ Public Class ThemeDataManager
                     Dim current As XmlAttribute = theElement.Attributes(i)
                     ' Names are lower-cased so attribute matching ignores case. "BgColor" and
                     ' "bgcolor" match the same case.
-                    Dim sVarName As String = current.Name.ToString.ToLower
+                    Dim sVarName As String = current.Name.ToLower
                     DataManager.RemoveSpecialCharacters(sVarName)
                     Select Case sVarName
                         Case "backgroundcolor", "background-color", "background_color", "bgcolor", "bg-color", "bg_color"
@@ -60,7 +59,7 @@ Public Class ThemeDataManager
             ' ChildNodes also holds comment and text nodes. Their names, such as "#comment", match
             ' no case below, so they are skipped.
             For i As Integer = 0 To theElement.ChildNodes.Count - 1
-                Dim sChildName As String = theElement.ChildNodes(i).Name.ToString().ToLower
+                Dim sChildName As String = theElement.ChildNodes(i).Name.ToLower
                 DataManager.RemoveSpecialCharacters(sChildName)
                 Select Case sChildName
                     Case "clock"
@@ -70,7 +69,7 @@ Public Class ThemeDataManager
                         Dim iClockY As Integer = myTheme.ClockLocation.Y
                         For j As Integer = 0 To theElement.ChildNodes(i).Attributes.Count - 1
                             Dim current As XmlAttribute = theElement.ChildNodes(i).Attributes(j)
-                            Dim sVarName As String = theElement.ChildNodes(i).Attributes(j).Name.ToString.ToLower
+                            Dim sVarName As String = current.Name.ToLower
                             DataManager.RemoveSpecialCharacters(sVarName)
                             Select Case sVarName
                                 Case "hoursminutescolor"
@@ -102,7 +101,7 @@ Public Class ThemeDataManager
                         End With
                         For j As Integer = 0 To theElement.ChildNodes(i).Attributes.Count - 1
                             Dim current As XmlAttribute = theElement.ChildNodes(i).Attributes(j)
-                            Dim sVarName As String = theElement.ChildNodes(i).Attributes(j).Name.ToString.ToLower
+                            Dim sVarName As String = current.Name.ToLower
                             DataManager.RemoveSpecialCharacters(sVarName)
                             Select Case sVarName
                                 Case "width"
@@ -128,7 +127,7 @@ Public Class ThemeDataManager
                         Dim x = -1, y = -1, width_ = -1, height_ = -1
                         For j As Integer = 0 To theElement.ChildNodes(i).Attributes.Count - 1
                             Dim current = theElement.ChildNodes(i).Attributes(j)
-                            Dim sAttribName As String = theElement.ChildNodes(i).Attributes(j).Name.ToString.ToLower
+                            Dim sAttribName As String = current.Name.ToLower
                             DataManager.RemoveSpecialCharacters(sAttribName)
                             Select Case sAttribName
                                 Case "name", "id" : sName = current.InnerText.ToLower
@@ -168,7 +167,7 @@ Public Class ThemeDataManager
                         Dim x = -1, y = -1, width_ = -1, height_ = -1
                         For j As Integer = 0 To theElement.ChildNodes(i).Attributes.Count - 1
                             Dim current As XmlAttribute = theElement.ChildNodes(i).Attributes(j)
-                            Dim sAttribName As String = theElement.ChildNodes(i).Attributes(j).Name.ToString.ToLower
+                            Dim sAttribName As String = current.Name.ToLower
                             DataManager.RemoveSpecialCharacters(sAttribName)
                             Select Case sAttribName
                                 Case "name", "id" : sName = current.InnerText.ToLower
@@ -216,8 +215,7 @@ Public Class ThemeDataManager
         ' Each attribute goes on its own line, so the file is easier to edit by hand.
         oSettings.NewLineOnAttributes = True
         Try
-            Using xmlr As XmlWriter = XmlWriter.Create(sPath, oSettings)
-                Dim myWriter As XmlWriter = xmlr
+            Using myWriter As XmlWriter = XmlWriter.Create(sPath, oSettings)
                 myWriter.WriteStartDocument()
                 myWriter.WriteStartElement("theme")
                 myWriter.WriteAttributeString("BackgroundColor", myTheme.FormBackgroundColor)
@@ -245,20 +243,19 @@ Public Class ThemeDataManager
 
                 ' These names must stay among the ones GetThemeFromFile maps to buttons, or the
                 ' styles will be dropped on reload.
-                WriteButtonStyle(xmlr, myTheme.StopButtonStyle, "stop")
-                WriteButtonStyle(xmlr, myTheme.AlertsButtonStyle, "alarms")
-                WriteButtonStyle(xmlr, myTheme.OptionsButtonStyle, "options")
-                WriteButtonStyle(xmlr, myTheme.ClearButtonStyle, "clear")
+                WriteButtonStyle(myWriter, myTheme.StopButtonStyle, "stop")
+                WriteButtonStyle(myWriter, myTheme.AlertsButtonStyle, "alarms")
+                WriteButtonStyle(myWriter, myTheme.OptionsButtonStyle, "options")
+                WriteButtonStyle(myWriter, myTheme.ClearButtonStyle, "clear")
 
                 ' These names must stay among the ones GetThemeFromFile maps to text boxes.
-                WriteTextBoxStyle(xmlr, myTheme.MusicTextBoxStyle, "music")
-                WriteTextBoxStyle(xmlr, myTheme.MessagesTextBoxStyle, "messages")
+                WriteTextBoxStyle(myWriter, myTheme.MusicTextBoxStyle, "music")
+                WriteTextBoxStyle(myWriter, myTheme.MessagesTextBoxStyle, "messages")
 
                 ' This closes the root "theme" element, after all child elements are written.
                 myWriter.WriteEndElement()
                 myWriter.WriteEndDocument()
                 myWriter.Flush()
-                myWriter = Nothing
             End Using
         Catch ex As Exception
             Trace.WriteLine(ex.ToString)
