@@ -1,5 +1,3 @@
-Imports System
-
 Public Class Alarm
     ''' <summary>
     ''' Values are saved as their integers (NoRepeat 0, Continuous 1) and read back by number, so

@@ -1,6 +1,4 @@
-Imports System
 Imports System.Xml
-Imports System.Diagnostics
 
 Public Class AlarmDataManager
 

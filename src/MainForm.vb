@@ -293,8 +293,8 @@ Public Class MainForm
                                 & "[Language=" & LastKnownLanguage & "])")
                 Trace.Flush()
             Else
-                Trace.WriteLine("(Language not found; MainForm_Load" & Chr(13) & Chr(10) & _
-                                ChrW(9) & "path=" & LastKnownLanguagePath & ")")
+                Trace.WriteLine("(Language not found; MainForm_Load" & vbCrLf & _
+                                vbTab & "path=" & LastKnownLanguagePath & ")")
                 Trace.Flush()
             End If
         End If
@@ -413,8 +413,8 @@ Public Class MainForm
                 uitxtMusicName.Text = UIAlarm.Music
 
                 If Directory.Exists(IconsPath) = False Then
-                    Trace.WriteLine("PlayAlarm; directory doesn't exist" & Chr(13) & Chr(10) & _
-                                    ChrW(9) & "directory=" & IconsPath)
+                    Trace.WriteLine("PlayAlarm; directory doesn't exist" & vbCrLf & _
+                                    vbTab & "directory=" & IconsPath)
                     Trace.Flush()
                 End If
 
@@ -431,9 +431,9 @@ Public Class MainForm
                 ElseIf UIAlarm.Icon <> String.Empty Then
                     Me.DisplayMessage("'" & UIAlarm.Icon & "' doesn't exist at '" & Me.IconsPath & "'")
 
-                    Trace.WriteLine("PlayAlarm; icon doesn't exist" & Chr(13) & Chr(10) & _
-                                    ChrW(9) & "icon=" & UIAlarm.Icon & Chr(13) & Chr(10) & _
-                                    ChrW(9) & "directory=" & IconsPath)
+                    Trace.WriteLine("PlayAlarm; icon doesn't exist" & vbCrLf & _
+                                    vbTab & "icon=" & UIAlarm.Icon & vbCrLf & _
+                                    vbTab & "directory=" & IconsPath)
                     Trace.Flush()
                 End If
 
@@ -479,7 +479,7 @@ Public Class MainForm
         If uitxtMessages.Text = "" Then
             uitxtMessages.Text = Message
         Else
-            uitxtMessages.Text = Message & Chr(13) & Chr(10) & uitxtMessages.Text
+            uitxtMessages.Text = Message & vbCrLf & uitxtMessages.Text
         End If
 
         If My.Settings.DisplayNotifyBubbles = True Then

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-Imports System.Drawing.Imaging
 Imports System.IO
 
 Partial Public Class OptionsForm
