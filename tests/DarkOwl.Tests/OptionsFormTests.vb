@@ -163,6 +163,8 @@ Public Class OptionsFormTests
                         MakeTheme(ProgramFolder & "themes/Ocean", "#003344")
                         options.uibtnRefreshThemes.PerformClick()
                         options.uicmbThemeList.SelectedItem = "Ocean"
+                        Dim iconLoaded As Boolean = False
+                        AddHandler main.uipicIcon.LoadCompleted, Sub() iconLoaded = True
                         options.uibtnSelectTheme.PerformClick()
 
                         Assert.Equal(ColorTranslator.FromHtml("#003344"), main.BackColor)
@@ -174,6 +176,8 @@ Public Class OptionsFormTests
 
                         ' Selecting again frees the preview image it replaces, releasing its file.
                         Dim earlier As Image = options.uipnlFormPreview.BackgroundImage
+                        ' A person's pause lets the idle icon's background load finish; Mono's picture box loads one at a time.
+                        Assert.True(WaitFor(Function() iconLoaded))
                         options.uibtnSelectTheme.PerformClick()
                         Assert.Throws(Of ArgumentException)(Function() earlier.Width)
                         Assert.Equal(40, options.uipnlFormPreview.BackgroundImage.Width)
